@@ -105,14 +105,15 @@ Public Class mainwin
         ' The counting pass consumed the stream, so it is reopened to read from the first line
         ' again.
         streampolefile = New StreamReader(polefilename.Text, System.Text.Encoding.UTF8)
+        Dim batchsteps As Integer 'the number of scripts in this batch; ntimesteps stays as the user set it
         If ntimesteps = -1 Then
             ' -1 means every line after firsttimestep; with 10 lines and firsttimestep 3 this
             ' gives 7.
-            ntimesteps = Math.Max(totalsteps - firsttimestep, 0)
+            batchsteps = Math.Max(totalsteps - firsttimestep, 0)
         Else
             ' Clamps the request to what the file holds; if firsttimestep exceeds the count the
             ' result is negative and the loop below writes no files.
-            ntimesteps = Math.Min(totalsteps - firsttimestep, ntimesteps)
+            batchsteps = Math.Min(totalsteps - firsttimestep, ntimesteps)
         End If
         Dim ctr As Integer 'track what line we are on
         For ctr = 1 To firsttimestep 'skip until our starting line is reached
@@ -156,7 +157,7 @@ Public Class mainwin
         End While
         ' Now we want to read the pole file to create all of the sections of script
         Dim i As Integer 'The index of the output string
-        For i = 1 To ntimesteps
+        For i = 1 To batchsteps
             readstring = streampolefile.ReadLine()
             Create_Script_File(i - 1, readstring, ScriptFileContents, outputfile)
         Next i

@@ -40,10 +40,10 @@ Public Class replaceoptions
             mainwin.materialcolor = matcolor.Text
             ' Invariant culture: "1.5" parses, "1,5" does not; failure only warns and closing goes
             ' on.
-            If Not Single.TryParse(muinftytb.Text, Globalization.NumberStyles.Any, Globalization.NumberFormatInfo.InvariantInfo, mainwin.muinfty) Then
+            If Not Single.TryParse(muinftytb.Text, Globalization.NumberStyles.Float, Globalization.NumberFormatInfo.InvariantInfo, mainwin.muinfty) Then
                 MsgBox("Invalid value of muinfty : should be a decipmal number with point separator.")
             End If
-            If Not Single.TryParse(nutb.Text, Globalization.NumberStyles.Any, Globalization.NumberFormatInfo.InvariantInfo, mainwin.nu) Then
+            If Not Single.TryParse(nutb.Text, Globalization.NumberStyles.Float, Globalization.NumberFormatInfo.InvariantInfo, mainwin.nu) Then
                 MsgBox("Invalid value of nu : should be a decipmal number with point separator.")
 
             End If
