@@ -41,6 +41,10 @@ Public Class ChangeSizeTests
         Assert.Equal({"a", "output run0", "b", "pitch 8E-09", "[output]", "c"}, File.ReadAllLines(Path.Combine(folder, "copy0.txt")))
         Assert.Equal({"a", "output run1", "b", "pitch 1.3E-08", "[output]", "c"}, File.ReadAllLines(Path.Combine(folder, "copy1.txt")))
         Assert.Equal("pitch 1.8E-08", File.ReadAllLines(Path.Combine(folder, "copy2.txt"))(3))
+
+        form.nbout.Value = 1
+        Assert.Equal({"Finished!"}, Windows.Said(AddressOf form.gobt.PerformClick))
+        Assert.Equal("pitch 8E-09", File.ReadAllLines(Path.Combine(folder, "copy0.txt"))(3))
     End Sub
 
     <Fact>

@@ -49,42 +49,60 @@ Public Class ScriptUtilityTests
         Assert.Equal(Path.Combine(folder, "run%d.txt"), main.outputscriptpath.Text)
     End Sub
 
+    ''' <summary>
+    ''' Presses Options and returns the replaceoptions dialog that it opens.
+    ''' </summary>
+    Private Function Options() As CPSim_script_utility.replaceoptions
+        main.openoptions.PerformClick()
+        System.Windows.Forms.Application.DoEvents()
+        Return CPSim_script_utility.My.MyProject.Forms.replaceoptions
+    End Function
+
     <Fact>
     Public Sub U4_OptionsSaveWritesBackAndCancelKeeps()
-        main.openoptions.PerformClick()
-        Dim options = CPSim_script_utility.My.MyProject.Forms.replaceoptions
-        System.Windows.Forms.Application.DoEvents()
-        Assert.Equal("out_%d", options.simoutname.Text)
-        Assert.Equal(-1D, options.nbtimevals.Value)
-        options.muinftytb.Text = "1,5"
-        Assert.Equal({"Invalid value of muinfty : should be a decipmal number with point separator."}, Windows.Said(AddressOf options.saveb.PerformClick))
+        Dim dialog = Options()
+        Assert.Equal("out_%d", dialog.simoutname.Text)
+        Assert.Equal(-1D, dialog.nbtimevals.Value)
+        dialog.muinftytb.Text = "1,5"
+        Assert.Equal({"Invalid value of muinfty : should be a decipmal number with point separator."}, Windows.Said(AddressOf dialog.saveb.PerformClick))
+        Assert.Equal(1.0F, main.muinfty)
 
-        main.openoptions.PerformClick()
-        options = CPSim_script_utility.My.MyProject.Forms.replaceoptions
-        System.Windows.Forms.Application.DoEvents()
-        options.simoutname.Text = "sim%d"
-        options.matname.Text = "silver"
-        options.muinftytb.Text = "2.5"
-        options.nutb.Text = "0.1"
-        options.matcolor.Text = "ff0000"
-        options.saveb.PerformClick()
+        dialog = Options()
+        dialog.simoutname.Text = "sim%d"
+        dialog.matname.Text = "silver"
+        dialog.muinftytb.Text = "2.5"
+        dialog.nutb.Text = "0.1"
+        dialog.saveb.PerformClick()
 
-        main.openoptions.PerformClick()
-        options = CPSim_script_utility.My.MyProject.Forms.replaceoptions
-        System.Windows.Forms.Application.DoEvents()
-        Assert.Equal("2.5", options.muinftytb.Text)
-        options.matname.Text = "lead"
-        options.discardb.PerformClick()
+        dialog = Options()
+        Assert.Equal("2.5", dialog.muinftytb.Text)
+        dialog.matname.Text = "lead"
+        GetType(System.Windows.Forms.Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dialog, {EventArgs.Empty})
+        Assert.Equal("lead", dialog.matname.Text)
+        dialog.discardb.PerformClick()
 
-        Poles("poles.txt", "7 1 0 a b c d")
-        main.generatebt.PerformClick()
-        Assert.Equal({"head", "output ""sim0""", "middle", "$ Ultrafast simulation time value: 7", "arbitrary_material silver 0 2.5 0.1 1 ff0000", vbTab & "pole a b c d", "tail"},
+        dialog = Options()
+        dialog.firsttimeval.Value = 1
+        dialog.Close()
+        dialog = Options()
+        dialog.matcolor.Text = "ff0000"
+        dialog.Close()
+
+        Poles("poles.txt", "", "6 1 0 a b c d", "", "7 1 0 a b c d")
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            main.generatebt.PerformClick()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        Assert.Equal({"head", "output ""sim1""", "middle", "$ Ultrafast simulation time value: 7", "arbitrary_material silver 0 2.5 0.1 1 ff0000", vbTab & "pole a b c d", "tail"},
                      File.ReadAllLines(Path.Combine(folder, "batch_0.txt")))
     End Sub
 
     <Fact>
     Public Sub U5_GenerateBatchWritesOneScriptPerStep()
-        Poles("poles.txt", "0.5 1 0 a1 b1 c1 d1", "1.5 2 1 a1 b1 a2 b2 c1 d1 c2 d2", "")
+        Poles("poles.txt", "0.5 1 0 a1 b1 c1 d1", "", "1.5 2 1 a1 b1 a2 b2 c1 d1 c2 d2", "")
         main.outputscriptpath.Text = Path.Combine(folder, "step%d.txt")
         main.generatebt.PerformClick()
         Assert.Equal({"head", "output ""out_0""", "middle", "$ Ultrafast simulation time value: 0.5", "arbitrary_material gold 0 1 0 1", vbTab & "pole a1 b1 c1 d1", "tail"},
@@ -100,7 +118,8 @@ Public Class ScriptUtilityTests
         main.generatebt.PerformClick()
         Assert.Equal(3, Directory.GetFiles(folder, "batch_*").Length)
 
-        Poles("five.txt", "1 1 0 a b c d", "2 1 0 a b c d", "3 1 0 a b c d", "4 1 0 a b c d", "5 1 0 a b c d")
+        File.WriteAllLines(Path.Combine(folder, "base.txt"), {"head", "[output]", "middle", "[replace]", "tail"})
+        Poles("poles.txt", "1 1 0 a b c d", "2 1 0 a b c d", "3 1 0 a b c d", "4 1 0 a b c d", "5 1 0 a b c d")
         main.generatebt.PerformClick()
         Assert.Equal(5, Directory.GetFiles(folder, "batch_*").Length)
         Assert.Equal(-1, main.ntimesteps)

@@ -60,8 +60,9 @@ Public Class Form1
                     ElseIf Textarray1(k).Contains("[pitch]") Then
 
                         ' Steps evenly from firstsize to finalsize over nbout files. With the
-                        ' defaults 8, 18 and 81 the step is 0.125 nm, so j = 40 gives 13 nm.
-                        stepsize = Convert.ToSingle(Me.firstsize.Value) + Convert.ToSingle(Me.finalsize.Value - Me.firstsize.Value) / Convert.ToSingle(Me.nbout.Value - 1) * j
+                        ' defaults 8, 18 and 81 the step is 0.125 nm, so j = 40 gives 13 nm; a single
+                        ' file gets firstsize.
+                        stepsize = Convert.ToSingle(Me.firstsize.Value) + Convert.ToSingle(Me.finalsize.Value - Me.firstsize.Value) / Convert.ToSingle(Math.Max(Me.nbout.Value - 1, 1)) * j
                         ' Scales nanometres to metres and swaps any decimal comma for a dot, so
                         ' the script gets a dot whatever the locale. 13 nm gives "1.3E-08".
                         Sw.WriteLine("pitch " & (stepsize * 0.000000001).ToString.Replace(",", "."))

@@ -73,9 +73,9 @@ Public Class mainwin
         Dim outputfile As String = outputscriptpath.Text
         If Not outputfile.Contains("%d") Then 'make sure that there is some new %d or a counter in the sequence
             ' Inserts the counter before the last dot, so "batch.txt" becomes "batch_%d.txt"; with
-            ' no dot it is appended.
+            ' no dot in the file name it is appended.
             Dim insertposition As Integer = outputfile.LastIndexOf(".") 'now determine where the end of the file extension is
-            If insertposition = -1 Then
+            If insertposition <= outputfile.LastIndexOfAny({"\"c, "/"c}) Then
                 outputfile = outputfile + "_%d"
             Else
                 outputfile = outputfile.Insert(insertposition, "_%d")
@@ -117,7 +117,9 @@ Public Class mainwin
         End If
         Dim ctr As Integer 'track what line we are on
         For ctr = 1 To firsttimestep 'skip until our starting line is reached
-            streampolefile.ReadLine()
+            Do 'blank lines are passed over, as in the count above
+                readstring = streampolefile.ReadLine()
+            Loop While readstring = "" And Not streampolefile.EndOfStream
         Next ctr
         'In order to prepare for this section I need to create a 2-D array that will be [Number of sections][Numver of lines]
         'So for this, I have the following sections: 1) Before output, 2) after output and before material/time step info, 3) after material/tims step info
@@ -155,12 +157,16 @@ Public Class mainwin
                 ScriptFileContents(2)(ScriptFileContents(2).Length - 1) = readstring
             End If
         End While
+        streamscriptfile.Dispose()
         ' Now we want to read the pole file to create all of the sections of script
         Dim i As Integer 'The index of the output string
         For i = 1 To batchsteps
-            readstring = streampolefile.ReadLine()
+            Do 'blank lines are passed over, as in the count above
+                readstring = streampolefile.ReadLine()
+            Loop While readstring = "" And Not streampolefile.EndOfStream
             Create_Script_File(i - 1, readstring, ScriptFileContents, outputfile)
         Next i
+        streampolefile.Dispose()
     End Sub
 
     Private Sub Create_Script_File(index As Integer, ByRef PoleString As String, ByRef ScriptFile()() As String, ByRef OutputFile As String)
@@ -181,9 +187,9 @@ Public Class mainwin
         Dim partsstring() As String = PoleString.Split(delimiters, StringSplitOptions.RemoveEmptyEntries) 'now split up the string
         Dim nterms As Single 'This is for reading the number of terms
         Dim nterms_int As Integer ' This is also for the number of terms
-        If Not Single.TryParse(partsstring(1), Globalization.NumberStyles.Any, System.Globalization.NumberFormatInfo.InvariantInfo, nterms) Then
-            ' A step whose counts do not parse gets no file, and the batch carries on with the
-            ' next step.
+        If partsstring.Length < 3 OrElse Not Single.TryParse(partsstring(1), Globalization.NumberStyles.Any, System.Globalization.NumberFormatInfo.InvariantInfo, nterms) Then
+            ' A step with fewer than 3 fields, or whose counts do not parse, gets no file, and the
+            ' batch carries on with the next step.
             Exit Sub
         End If
         ' CInt rounds to the nearest even number on halves, so 2.5 gives 2 terms.
@@ -207,7 +213,7 @@ Public Class mainwin
         Next i
         streamscript.WriteLine("$ Ultrafast simulation time value: " + partsstring(0)) 'we will want to put a comment on the ultrafast simulation
         'Now we want to write the material preamble
-        Dim materialstring As String = "arbitrary_material " + materialname + " " + removednterms.ToString + " " + muinfty.ToString + " " + nu.ToString + " " + nterms_int.ToString
+        Dim materialstring As String = "arbitrary_material " + materialname + " " + removednterms.ToString(System.Globalization.NumberFormatInfo.InvariantInfo) + " " + muinfty.ToString(System.Globalization.NumberFormatInfo.InvariantInfo) + " " + nu.ToString(System.Globalization.NumberFormatInfo.InvariantInfo) + " " + nterms_int.ToString
 
         ' The colour is written only when one is set, leaving the material line one field shorter
         ' otherwise.

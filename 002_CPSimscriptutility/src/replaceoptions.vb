@@ -6,9 +6,9 @@ Public Class replaceoptions
 
 
     ''' <summary>
-    ''' Also runs on each activation, reloading every field from mainwin.
+    ''' Fills every field from mainwin when the dialog opens; a later activation keeps the edits.
     ''' </summary>
-    Private Sub replaceoptions_Load(sender As Object, e As EventArgs) Handles Me.Load, Me.Activated
+    Private Sub replaceoptions_Load(sender As Object, e As EventArgs) Handles Me.Load
         simoutname.Text = mainwin.outputbasename
         simoutreplace.Text = mainwin.outputtoreplace
         txttoreplace.Text = mainwin.texttoreplace
@@ -38,14 +38,18 @@ Public Class replaceoptions
             mainwin.firsttimestep = CInt(firsttimeval.Value)
             mainwin.ntimesteps = CInt(nbtimevals.Value)
             mainwin.materialcolor = matcolor.Text
-            ' Invariant culture: "1.5" parses, "1,5" does not; failure only warns and closing goes
-            ' on.
-            If Not Single.TryParse(muinftytb.Text, Globalization.NumberStyles.Float, Globalization.NumberFormatInfo.InvariantInfo, mainwin.muinfty) Then
+            ' Invariant culture: "1.5" parses, "1,5" does not; failure only warns, keeps the old value
+            ' and closing goes on.
+            Dim parsed As Single
+            If Not Single.TryParse(muinftytb.Text, Globalization.NumberStyles.Float, Globalization.NumberFormatInfo.InvariantInfo, parsed) Then
                 MsgBox("Invalid value of muinfty : should be a decipmal number with point separator.")
+            Else
+                mainwin.muinfty = parsed
             End If
-            If Not Single.TryParse(nutb.Text, Globalization.NumberStyles.Float, Globalization.NumberFormatInfo.InvariantInfo, mainwin.nu) Then
+            If Not Single.TryParse(nutb.Text, Globalization.NumberStyles.Float, Globalization.NumberFormatInfo.InvariantInfo, parsed) Then
                 MsgBox("Invalid value of nu : should be a decipmal number with point separator.")
-
+            Else
+                mainwin.nu = parsed
             End If
             Saved = True
 
@@ -62,7 +66,7 @@ Public Class replaceoptions
         Me.Close()
     End Sub
 
-    Private Sub Something_Changed(sender As Object, e As EventArgs) Handles simoutname.TextChanged, simoutreplace.TextChanged, txttoreplace.TextChanged, matname.TextChanged, firsttimeval.AutoSizeChanged, nbtimevals.AutoSizeChanged, muinftytb.TextChanged, nutb.TextChanged
+    Private Sub Something_Changed(sender As Object, e As EventArgs) Handles simoutname.TextChanged, simoutreplace.TextChanged, txttoreplace.TextChanged, matname.TextChanged, firsttimeval.ValueChanged, nbtimevals.ValueChanged, muinftytb.TextChanged, nutb.TextChanged, matcolor.TextChanged
         Saved = False
     End Sub
 End Class
