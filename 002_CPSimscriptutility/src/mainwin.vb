@@ -17,7 +17,7 @@ Public Class mainwin
     ''' <summary>
     ''' Space and tab; the split removes empty entries, so runs of either act as one separator.
     ''' </summary>
-    Dim delimiters As Char() = {Chr(32), Chr(&H9)} 'the delimiters for splitting a line 
+    Dim delimiters As Char() = {" "c, ControlChars.Tab} 'the delimiters for splitting a line 
 
     Private Sub loadscriptbt_Click(sender As Object, e As EventArgs) Handles loadscriptbt.Click
         openfiledialog.Filter = "Text files (*.txt)|*.txt|All files (*.*)|*.*"
@@ -207,7 +207,7 @@ Public Class mainwin
             streamscript.WriteLine(ScriptFile(0)(i))
         Next i
         'Next write down the output parameter for the script
-        streamscript.WriteLine("output " + Chr(34) + outputbasenamereal + Chr(34))
+        streamscript.WriteLine("output " + ControlChars.Quote + outputbasenamereal + ControlChars.Quote)
         For i = 0 To ScriptFile(1).Length - 1 'almost there,now we need the time steps in between
             streamscript.WriteLine(ScriptFile(1)(i))
         Next i
