@@ -34,7 +34,7 @@ Public Class Form1
 
         Sr.Dispose()
 
-        Dim stepsize As Single
+        Dim currentsize As Single
 
         For j As Integer = 0 To Me.nbout.Value - 1
             Dim cps As Integer = 1
@@ -62,10 +62,10 @@ Public Class Form1
                         ' Steps evenly from firstsize to finalsize over nbout files. With the
                         ' defaults 8, 18 and 81 the step is 0.125 nm, so j = 40 gives 13 nm; a single
                         ' file gets firstsize.
-                        stepsize = Convert.ToSingle(Me.firstsize.Value) + Convert.ToSingle(Me.finalsize.Value - Me.firstsize.Value) / Convert.ToSingle(Math.Max(Me.nbout.Value - 1, 1)) * j
+                        currentsize = Convert.ToSingle(Me.firstsize.Value) + Convert.ToSingle(Me.finalsize.Value - Me.firstsize.Value) / Convert.ToSingle(Math.Max(Me.nbout.Value - 1, 1)) * j
                         ' Scales nanometres to metres and swaps any decimal comma for a dot, so
                         ' the script gets a dot whatever the locale. 13 nm gives "1.3E-08".
-                        Sw.WriteLine("pitch " & (stepsize * 0.000000001).ToString.Replace(",", "."))
+                        Sw.WriteLine("pitch " & (currentsize * 0.000000001).ToString.Replace(",", "."))
                         i = i + 1
 
                         If i = 2 Then
